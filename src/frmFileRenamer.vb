@@ -85,16 +85,16 @@ Public Class frmFileRenamer
 
         lbDirectories.Items.Clear()
         For Each strDir1 In My.Computer.FileSystem.GetDirectories(dm)
-            ' Removing dm and then everything up to the first backslash gives the bare name. This
-            ' works whether or not dm ends in "\": "C:\Docs\Pics" under "C:\Docs" gives "Pics",
+            ' Removing dm and then everything up to the first directory separator gives the bare name. This
+            ' works whether or not dm ends in one: "C:\Docs\Pics" under "C:\Docs" gives "Pics",
             ' and "C:\Docs" under "C:\" gives "Docs".
             strDir3 = Mid(strDir1, Len(dm) + 1)
-            lbDirectories.Items.Add(Mid(strDir3, InStr(strDir3, "\") + 1))
+            lbDirectories.Items.Add(Mid(strDir3, InStr(strDir3, Path.DirectorySeparatorChar) + 1))
         Next
         lbFiles.Items.Clear()
         For Each strDir2 In My.Computer.FileSystem.GetFiles(dm, FileIO.SearchOption.SearchTopLevelOnly, strTempFilter)
             strDir3 = Mid(strDir2, Len(dm) + 1)
-            lbFiles.Items.Add(Mid(strDir3, InStr(strDir3, "\") + 1))
+            lbFiles.Items.Add(Mid(strDir3, InStr(strDir3, Path.DirectorySeparatorChar) + 1))
         Next
 
     End Sub
@@ -233,7 +233,7 @@ Public Class frmFileRenamer
                     ' strFileDate stays "" unless this box is checked, so the date options alone
                     ' change nothing.
                     If Me.cbAddDate.Checked Then
-                        dateFileDate = IO.File.GetLastWriteTime(strPath + "\" + strNonNumberedFiles)
+                        dateFileDate = IO.File.GetLastWriteTime(strPath + Path.DirectorySeparatorChar + strNonNumberedFiles)
                         strFileDate = Format(dateFileDate, "yyyyMMdd")
                     End If
                     If Me.rbDoNotRenumber.Checked Then
@@ -256,7 +256,7 @@ Public Class frmFileRenamer
                         tbFeedback.Text = strNonNumberedFiles + " becomes --> " + strNewFilename + "       " + Mid(tbFeedback.Text, 1, 1000)
                         ' Rename raises an exception if the old file is missing or the new name
                         ' cannot be used. That ends the loop, and later files keep their names.
-                        renameMoveFile(strPath + "\" + strNonNumberedFiles, strPath + "\" + strNewFilename)
+                        renameMoveFile(strPath + Path.DirectorySeparatorChar + strNonNumberedFiles, strPath + Path.DirectorySeparatorChar + strNewFilename)
                     End If
                 End If
                 ' This counts all list items, not just the selected ones, so it refreshes at
@@ -285,10 +285,10 @@ Public Class frmFileRenamer
 
     Private Sub lbDirectories_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lbDirectories.SelectedIndexChanged
 
-        If Me.tbDirPath.Text.EndsWith("\") Then
+        If Me.tbDirPath.Text.EndsWith(Path.DirectorySeparatorChar) Then
             Me.tbDirPath.Text = Me.tbDirPath.Text & (Me.lbDirectories.Items(Me.lbDirectories.SelectedIndex))
         Else
-            Me.tbDirPath.Text = Me.tbDirPath.Text + "\" & (Me.lbDirectories.Items(Me.lbDirectories.SelectedIndex))
+            Me.tbDirPath.Text = Me.tbDirPath.Text + Path.DirectorySeparatorChar & (Me.lbDirectories.Items(Me.lbDirectories.SelectedIndex))
         End If
         updateFiles(Me.tbDirPath.Text, Me.tbFileFilter.Text)
 
@@ -304,12 +304,12 @@ Public Class frmFileRenamer
         Dim strDir2 As String
 
         strDir1 = Me.tbDirPath.Text
-        ' The path must contain a backslash. "C:\Docs" becomes "C:", and the step below turns a
+        ' The path must contain a directory separator. "C:\Docs" becomes "C:", and the step below turns a
         ' bare drive into "C:\", so at the root the path stays "C:\".
-        intRevChar = InStrRev(strDir1, "\")
+        intRevChar = InStrRev(strDir1, Path.DirectorySeparatorChar)
         strDir2 = Mid(strDir1, 1, intRevChar - 1)
-        If (InStr(strDir2, "\") = 0) Then
-            strDir2 = strDir2 & "\"
+        If (InStr(strDir2, Path.DirectorySeparatorChar) = 0) Then
+            strDir2 = strDir2 & Path.DirectorySeparatorChar
         End If
         Me.tbDirPath.Text = strDir2
         updateFiles(Me.tbDirPath.Text, Me.tbFileFilter.Text)
