@@ -219,10 +219,10 @@ Public Class frmFileRenamer
 
                     strNonNumberedFiles = Me.lbFiles.Items(curIdx)
                     strNewFilename = strNonNumberedFiles
-                    ' InStr finds the first dot, so everything after it is kept as the extension:
-                    ' "a.b.jpg" splits into "a" and ".b.jpg". A name with no dot gets an empty
+                    ' InStrRev finds the last dot, so only what follows it is kept as the extension:
+                    ' "a.b.jpg" splits into "a.b" and ".jpg". A name with no dot gets an empty
                     ' extension.
-                    intExtPos = InStr(strNonNumberedFiles, ".")
+                    intExtPos = InStrRev(strNonNumberedFiles, ".")
                     If intExtPos = 0 Then intExtPos = Len(strNonNumberedFiles) + 1
                     strOrigFilename = Mid(strNonNumberedFiles, 1, intExtPos - 1)
                     strFileExt = Mid(strNonNumberedFiles, intExtPos)
@@ -285,6 +285,8 @@ Public Class frmFileRenamer
 
     Private Sub lbDirectories_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lbDirectories.SelectedIndexChanged
 
+        ' updateFiles clears this list, which can raise this event again with no selection.
+        If Me.lbDirectories.SelectedIndex < 0 Then Exit Sub
         If Me.tbDirPath.Text.EndsWith(Path.DirectorySeparatorChar) Then
             Me.tbDirPath.Text = Me.tbDirPath.Text & (Me.lbDirectories.Items(Me.lbDirectories.SelectedIndex))
         Else

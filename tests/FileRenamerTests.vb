@@ -197,14 +197,14 @@ Public Class FileRenamerTests
     End Sub
 
     <Fact>
-    Public Sub TokenIgnoresCaseAndGoesOnceAndANameWithNoDotKeepsNoExtension()
-        ShowFolder("Trip_trip.jpg", "notes")
+    Public Sub TokenIgnoresCaseAndGoesOnceAndTheExtensionStartsAtTheLastDot()
+        ShowFolder("Trip_trip.jpg", "notes", "a.b.jpg")
         form.cbAddSuffix.Checked = True
         form.tbSuffix.Text = "X"
         form.cbRemoveToken.Checked = True
         form.tbToken.Text = "TRIP"
-        RenameSelected("Trip_trip.jpg", "notes")
-        Assert.Equal({"_tripX.jpg", "notesX"}, FilesOnDisk())
+        RenameSelected("Trip_trip.jpg", "notes", "a.b.jpg")
+        Assert.Equal({"_tripX.jpg", "a.bX.jpg", "notesX"}, FilesOnDisk())
     End Sub
 
     <Fact>
