@@ -188,8 +188,7 @@ Public Class frmFileRenamer
         Dim strNonNumberedFiles As String
         Dim tempstrPrefix As String
         Dim tempstrSuffix As String
-        ' MsgBoxResult.Ok is 1, so any other answer cancels.
-        If intRetVal = 1 Then
+        If intRetVal = MsgBoxResult.Ok Then
             If (Me.cbAddPrefix.Checked = True) Then
                 tempstrPrefix = Trim(Me.tbPrefix.Text)
             Else
