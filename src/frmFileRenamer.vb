@@ -163,7 +163,7 @@ Public Class frmFileRenamer
         Dim curIdx As Integer
         Dim intExtPos As Integer
         Dim intNumber As Integer
-        Dim intNumFilesChosen As Integer
+        Dim intNumFilesListed As Integer
         Dim intRetVal As Integer
         Dim strNewFilename As String
         Dim strOrigFilename As String
@@ -182,7 +182,7 @@ Public Class frmFileRenamer
         intNumber = Val(Me.tbStartingNumber.Text)
         strPath = Trim(Me.tbDirPath.Text)
 
-        intNumFilesChosen = Me.lbFiles.Items.Count
+        intNumFilesListed = Me.lbFiles.Items.Count
         intRetVal = MsgBox("Warning!!! This operation is NOT reversible.  Press Cancel if you do not wish to rename the files at this time", MsgBoxStyle.OkCancel, "Files Renaming")
 
         Dim strNonNumberedFiles As String
@@ -212,7 +212,7 @@ Public Class frmFileRenamer
             If Me.rbDateAfter.Checked Then
                 intDatePosition = constInsertDateAfter
             End If
-            For curIdx = 0 To intNumFilesChosen - 1
+            For curIdx = 0 To intNumFilesListed - 1
                 If Me.lbFiles.GetSelected(curIdx) Then
 
 
